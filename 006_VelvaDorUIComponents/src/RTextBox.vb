@@ -99,7 +99,7 @@ Public Class RTextBox
                     ' The percent sign is only removed, not scaled, so "15%" gives 15, not 0.15.
                     getValue = Double.Parse(Replace(Me.Text, "%", ""))
                 Else
-                    getValue = ""
+                    getValue = Me.Text
                 End If
             ElseIf Me.DataType = VelvaDor.UIComponents.Enumerations.RDataType.String_ Then
                 getValue = ""

@@ -440,11 +440,12 @@ Public Class taskExplorerBar
     ''' <summary>
     ''' Key must be a group key the bar already has, such as "Home" or "PropertyAnalysis".
     ''' ShowGroup, HideGroup and SelectGroup look groups up by those fixed strings, so once a
-    ''' group's key is changed here they no longer find it under the old string.
+    ''' group's key is changed here they no longer find it under the old string; the new text is
+    ''' set on the group under its new key.
     ''' </summary>
     Public Sub ChangeGroupName(ByVal Key As String, ByVal NewKey As String, ByVal NewGroupName As String)
         UltraExplorerBar1.Groups.Item(Key).Key = NewKey
-        UltraExplorerBar1.Groups.Item(Key).Text = NewGroupName
+        UltraExplorerBar1.Groups.Item(NewKey).Text = NewGroupName
     End Sub
 
 #End Region

@@ -39,12 +39,12 @@ Public Class Form1
         b.Append("<BR><BR><B>Total Number of Employees are " & _
             count.ToString() & "</B>")
 
-        ' HTML is saved under an .xls name relative to the current directory; the lowercase name
-        ' in Process.Start matches because Windows ignores case.
+        ' HTML is saved under an .xls name relative to the current directory, and that same name is
+        ' started.
         Dim myStreamWriter As StreamWriter = New StreamWriter("FredXLS.xls")
         myStreamWriter.Write(b.ToString())
         myStreamWriter.Close()
-        Process.Start("fredxls.xls")
+        Process.Start("FredXLS.xls")
     End Sub
 
     Private Sub ReadFileOutputXLS()

@@ -215,13 +215,13 @@ Namespace Infragistics.Win.UltraWinExplorerBar
                 group.Header = Nothing
                 If Not group.Visible Then Continue For
                 Dim headerLook As Appearance = GroupSettings.AppearancesSmall.HeaderAppearance
-                group.Header = New Label With {.Text = group.Text, .Location = New Point(0, y), .Size = New Size(width, 22), .TextAlign = ContentAlignment.MiddleLeft,
+                group.Header = New Label With {.Text = group.Text, .Location = New Point(0, y), .Size = New Size(width, 22), .TextAlign = ContentAlignment.MiddleLeft, .UseMnemonic = False,
                     .BackColor = If(headerLook.BackColor = Color.Empty, SystemColors.Control, headerLook.BackColor), .BorderStyle = BorderStyle.FixedSingle,
                     .Font = New Font(Font, If(headerLook.FontData.Bold = DefaultableBoolean.True, FontStyle.Bold, FontStyle.Regular))}
                 Controls.Add(group.Header)
                 y += 22 + GroupSettings.ItemAreaInnerMargins.Top
                 For Each item As UltraExplorerBarItem In group.Items
-                    Controls.Add(ItemControl(item, y, width))
+                    AddItem(item, y, width)
                     y += If(item.Settings.Style = ItemStyle.Separator, 6, 20)
                 Next
                 y += 8
@@ -229,27 +229,28 @@ Namespace Infragistics.Win.UltraWinExplorerBar
             ResumeLayout()
         End Sub
 
-        Private Function ItemControl(ByVal item As UltraExplorerBarItem, ByVal y As Integer, ByVal width As Integer) As Control
+        Private Sub AddItem(ByVal item As UltraExplorerBarItem, ByVal y As Integer, ByVal width As Integer)
             Dim look As Appearance = item.Settings.AppearancesSmall.Appearance
             Dim indent As Integer = item.Settings.Indent
             Select Case item.Settings.Style
                 Case ItemStyle.Separator
-                    Return New Label With {.Location = New Point(indent, y + 2), .Size = New Size(width - indent, 1), .BackColor = SystemColors.ControlDark}
+                    Controls.Add(New Label With {.Location = New Point(indent, y + 2), .Size = New Size(width - indent, 1), .BackColor = SystemColors.ControlDark})
+                    Return
                 Case ItemStyle.Label, ItemStyle.Header
-                    Return New Label With {.Text = item.Text, .Location = New Point(indent, y), .Size = New Size(width - indent, 18),
-                        .Font = New Font(Font, If(look.FontData.Bold = DefaultableBoolean.True, FontStyle.Bold, FontStyle.Regular))}
+                    Controls.Add(New Label With {.Text = item.Text, .Location = New Point(indent, y), .Size = New Size(width - indent, 18), .UseMnemonic = False,
+                        .Font = New Font(Font, If(look.FontData.Bold = DefaultableBoolean.True, FontStyle.Bold, FontStyle.Regular))})
+                    Return
             End Select
-            Dim link As New LinkLabel With {.Text = item.Text, .Location = New Point(indent, y), .Size = New Size(width - indent, 18), .Tag = item,
-                .LinkBehavior = LinkBehavior.HoverUnderline, .BackColor = Color.Transparent}
-            If look.ForeColor <> Color.Empty Then link.LinkColor = look.ForeColor
             Dim image As Image = TryCast(look.Image, Image)
             If image IsNot Nothing Then
-                link.Image = image
-                link.ImageAlign = ContentAlignment.MiddleLeft
-                link.Padding = New Padding(image.Width + 4, 0, 0, 0)
+                Controls.Add(New PictureBox With {.Image = image, .Location = New Point(indent, y + 1), .Size = image.Size})
+                indent += image.Width + 4
             End If
+            Dim link As New LinkLabel With {.Text = item.Text, .Location = New Point(indent, y), .Size = New Size(width - indent, 18), .UseMnemonic = False,
+                .LinkBehavior = LinkBehavior.HoverUnderline, .BackColor = Color.Transparent}
+            If look.ForeColor <> Color.Empty Then link.LinkColor = look.ForeColor
             AddHandler link.Click, Sub(sender As Object, e As EventArgs) RaiseEvent ItemClick(Me, New ItemEventArgs(item))
-            Return link
-        End Function
+            Controls.Add(link)
+        End Sub
     End Class
 End Namespace

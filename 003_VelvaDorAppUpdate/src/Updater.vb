@@ -3,7 +3,8 @@ Imports System.IO
 Imports System.Configuration.ConfigurationSettings
 
 Public Class Updater
-    Private Shared UpdateFileLoc As String = "http://updates.example/appupdates/mortgagecalculator/updateconfig.xml"
+    ' The configuration's UpdateFileLoc, when present, points the check elsewhere.
+    Private Shared UpdateFileLoc As String = If(AppSettings.Item("UpdateFileLoc"), "http://updates.example/appupdates/mortgagecalculator/updateconfig.xml")
 
 
     Public Shared Function CheckUpdates(ByVal path As String) As Boolean

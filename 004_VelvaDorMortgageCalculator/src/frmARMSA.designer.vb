@@ -558,7 +558,7 @@ Partial Class frmARMSA
         '
         Me.txtInitialRateMargin.BackColor = System.Drawing.Color.LightGoldenrodYellow
         Me.txtInitialRateMargin.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtInitialRateMargin.DataType = VelvaDor.UIComponents.Enumerations.RDataType.rPercentage
+        Me.txtInitialRateMargin.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Percentage_
         Me.txtInitialRateMargin.Location = New System.Drawing.Point(200, 152)
         Me.txtInitialRateMargin.Name = "txtInitialRateMargin"
         Me.txtInitialRateMargin.Save = False
@@ -578,7 +578,7 @@ Partial Class frmARMSA
         '
         Me.txtMaxInterestRate.BackColor = System.Drawing.Color.LightGoldenrodYellow
         Me.txtMaxInterestRate.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtMaxInterestRate.DataType = VelvaDor.UIComponents.Enumerations.RDataType.rPercentage
+        Me.txtMaxInterestRate.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Percentage_
         Me.txtMaxInterestRate.Location = New System.Drawing.Point(200, 172)
         Me.txtMaxInterestRate.Name = "txtMaxInterestRate"
         Me.txtMaxInterestRate.Save = False
@@ -614,7 +614,7 @@ Partial Class frmARMSA
         '
         Me.txtMaxSubsequentRateAdjustment.BackColor = System.Drawing.Color.LightGoldenrodYellow
         Me.txtMaxSubsequentRateAdjustment.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtMaxSubsequentRateAdjustment.DataType = VelvaDor.UIComponents.Enumerations.RDataType.rPercentage
+        Me.txtMaxSubsequentRateAdjustment.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Percentage_
         Me.txtMaxSubsequentRateAdjustment.Location = New System.Drawing.Point(200, 212)
         Me.txtMaxSubsequentRateAdjustment.Name = "txtMaxSubsequentRateAdjustment"
         Me.txtMaxSubsequentRateAdjustment.Save = False
@@ -626,7 +626,7 @@ Partial Class frmARMSA
         '
         Me.txtMaxInitialRateAdjustment.BackColor = System.Drawing.Color.LightGoldenrodYellow
         Me.txtMaxInitialRateAdjustment.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtMaxInitialRateAdjustment.DataType = VelvaDor.UIComponents.Enumerations.RDataType.rPercentage
+        Me.txtMaxInitialRateAdjustment.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Percentage_
         Me.txtMaxInitialRateAdjustment.Location = New System.Drawing.Point(200, 192)
         Me.txtMaxInitialRateAdjustment.Name = "txtMaxInitialRateAdjustment"
         Me.txtMaxInitialRateAdjustment.Save = False
@@ -638,7 +638,7 @@ Partial Class frmARMSA
         '
         Me.txtMinimumInterestRate.BackColor = System.Drawing.Color.LightGoldenrodYellow
         Me.txtMinimumInterestRate.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtMinimumInterestRate.DataType = VelvaDor.UIComponents.Enumerations.RDataType.rPercentage
+        Me.txtMinimumInterestRate.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Percentage_
         Me.txtMinimumInterestRate.Location = New System.Drawing.Point(200, 232)
         Me.txtMinimumInterestRate.Name = "txtMinimumInterestRate"
         Me.txtMinimumInterestRate.Save = False

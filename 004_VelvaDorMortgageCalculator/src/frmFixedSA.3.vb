@@ -10,11 +10,11 @@ Partial Public Class frmFixedSA
     Dim _mortgageDetailsID As Integer
     Dim _loanAmount As Double
     Dim _loantype As Mortgage.LoanTypeEnum
-    Private _fixed As Mortgage
+    Private _fixed As New Mortgage
     Dim memoryStream As MemoryStream
-    Private ultraDocManagerFileName As String
-    Private customUltraDocManagerFileName As String
-    Dim ms As MortgageSerializer
+    Private ultraDocManagerFileName As String = "RETB." + Me.GetType().ToString() + ".udm"
+    Private customUltraDocManagerFileName As String = "RETB." + Me.GetType().ToString() + ".custom.udm"
+    Dim ms As New MortgageSerializer
 
     Public WithEvents UltraDockManager1 As Infragistics.Win.UltraWinDock.UltraDockManager
     Public WithEvents cboExtraFrequency As System.Windows.Forms.ComboBox
@@ -23,6 +23,13 @@ Partial Public Class frmFixedSA
     Public WithEvents txtPrincipal As VelvaDor.UIComponents.RTextBox
     Public WithEvents txtStartDate As System.Windows.Forms.DateTimePicker
     Public WithEvents txtTerm As System.Windows.Forms.TextBox
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+    End Sub
 
 #Region "Accessors"
 
@@ -203,6 +210,7 @@ Partial Public Class frmFixedSA
                 ' paid with extras.
                 txtWEPInterestSavings.Text = Format(_fixed.InterestSavings(_fixed.TotalInterestPaidOverLifeOfLoanWOEP(_fixed.LoanTermMonths), _fixed.TotalInterest), textFormatter)
             End If
+            Return True
         Else
             Return False
         End If

@@ -1,6 +1,36 @@
 Partial Class frmFixedSA
     Inherits System.Windows.Forms.Form
 
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    Public WithEvents _Form2UnpinnedTabAreaLeft As Infragistics.Win.UltraWinDock.UnpinnedTabArea
+    Public WithEvents _Form2UnpinnedTabAreaRight As Infragistics.Win.UltraWinDock.UnpinnedTabArea
+    Public WithEvents _Form2UnpinnedTabAreaTop As Infragistics.Win.UltraWinDock.UnpinnedTabArea
+    Public WithEvents _Form2UnpinnedTabAreaBottom As Infragistics.Win.UltraWinDock.UnpinnedTabArea
+    Public WithEvents _Form2AutoHideControl As Infragistics.Win.UltraWinDock.AutoHideControl
+    Public WithEvents WindowDockingArea1 As Infragistics.Win.UltraWinDock.WindowDockingArea
+    Public WithEvents WindowDockingArea2 As Infragistics.Win.UltraWinDock.WindowDockingArea
+    Public WithEvents DockableWindow1 As Infragistics.Win.UltraWinDock.DockableWindow
+    Public WithEvents DockableWindow2 As Infragistics.Win.UltraWinDock.DockableWindow
+    Public WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents Label7 As System.Windows.Forms.Label
+    Public WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents cmdCalculate As System.Windows.Forms.Button
+
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
@@ -203,7 +233,7 @@ Partial Class frmFixedSA
         'txtPMI
         '
         Me.txtPMI.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtPMI.DataType = VelvaDor.UIComponents.Enumerations.RDataType.[decimal]
+        Me.txtPMI.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Currency_
         Me.txtPMI.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtPMI.Location = New System.Drawing.Point(136, 204)
         Me.txtPMI.Name = "txtPMI"
@@ -242,7 +272,7 @@ Partial Class frmFixedSA
         'txtAnnualPropertyTax
         '
         Me.txtAnnualPropertyTax.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtAnnualPropertyTax.DataType = VelvaDor.UIComponents.Enumerations.RDataType.[decimal]
+        Me.txtAnnualPropertyTax.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Currency_
         Me.txtAnnualPropertyTax.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtAnnualPropertyTax.Location = New System.Drawing.Point(136, 156)
         Me.txtAnnualPropertyTax.Name = "txtAnnualPropertyTax"
@@ -313,7 +343,7 @@ Partial Class frmFixedSA
         '
         Me.txtRate.BackColor = System.Drawing.Color.LightGoldenrodYellow
         Me.txtRate.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtRate.DataType = VelvaDor.UIComponents.Enumerations.RDataType.int
+        Me.txtRate.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Integer_
         Me.txtRate.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtRate.Location = New System.Drawing.Point(136, 24)
         Me.txtRate.Name = "txtRate"
@@ -345,7 +375,7 @@ Partial Class frmFixedSA
         '
         Me.txtPrincipal.BackColor = System.Drawing.Color.LightGoldenrodYellow
         Me.txtPrincipal.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtPrincipal.DataType = VelvaDor.UIComponents.Enumerations.RDataType.[decimal]
+        Me.txtPrincipal.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Currency_
         Me.txtPrincipal.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtPrincipal.Location = New System.Drawing.Point(136, 4)
         Me.txtPrincipal.Name = "txtPrincipal"
@@ -423,7 +453,7 @@ Partial Class frmFixedSA
         'txtExtraAmount
         '
         Me.txtExtraAmount.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtExtraAmount.DataType = VelvaDor.UIComponents.Enumerations.RDataType.[decimal]
+        Me.txtExtraAmount.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Currency_
         Me.txtExtraAmount.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtExtraAmount.Location = New System.Drawing.Point(136, 96)
         Me.txtExtraAmount.Name = "txtExtraAmount"
@@ -435,7 +465,7 @@ Partial Class frmFixedSA
         'txtAnnualHazardInsurance
         '
         Me.txtAnnualHazardInsurance.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtAnnualHazardInsurance.DataType = VelvaDor.UIComponents.Enumerations.RDataType.[decimal]
+        Me.txtAnnualHazardInsurance.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Currency_
         Me.txtAnnualHazardInsurance.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtAnnualHazardInsurance.Location = New System.Drawing.Point(136, 176)
         Me.txtAnnualHazardInsurance.Name = "txtAnnualHazardInsurance"

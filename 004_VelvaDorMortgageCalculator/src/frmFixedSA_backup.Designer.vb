@@ -305,7 +305,7 @@ Partial Class frmFixedSA_Backup
         'txtPMI
         '
         Me.txtPMI.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtPMI.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Currency
+        Me.txtPMI.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Currency_
         Me.txtPMI.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtPMI.Location = New System.Drawing.Point(136, 204)
         Me.txtPMI.Name = "txtPMI"
@@ -335,7 +335,7 @@ Partial Class frmFixedSA_Backup
         'txtAnnualHazardInsurance
         '
         Me.txtAnnualHazardInsurance.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtAnnualHazardInsurance.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Currency
+        Me.txtAnnualHazardInsurance.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Currency_
         Me.txtAnnualHazardInsurance.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtAnnualHazardInsurance.Location = New System.Drawing.Point(136, 176)
         Me.txtAnnualHazardInsurance.Name = "txtAnnualHazardInsurance"
@@ -356,7 +356,7 @@ Partial Class frmFixedSA_Backup
         'txtAnnualPropertyTax
         '
         Me.txtAnnualPropertyTax.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtAnnualPropertyTax.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Currency
+        Me.txtAnnualPropertyTax.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Currency_
         Me.txtAnnualPropertyTax.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtAnnualPropertyTax.Location = New System.Drawing.Point(136, 156)
         Me.txtAnnualPropertyTax.Name = "txtAnnualPropertyTax"
@@ -427,7 +427,7 @@ Partial Class frmFixedSA_Backup
         '
         Me.txtRate.BackColor = System.Drawing.Color.LightGoldenrodYellow
         Me.txtRate.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtRate.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Percent
+        Me.txtRate.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Percentage_
         Me.txtRate.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtRate.Location = New System.Drawing.Point(136, 24)
         Me.txtRate.Name = "txtRate"
@@ -459,7 +459,7 @@ Partial Class frmFixedSA_Backup
         '
         Me.txtPrincipal.BackColor = System.Drawing.Color.LightGoldenrodYellow
         Me.txtPrincipal.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtPrincipal.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Currency
+        Me.txtPrincipal.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Currency_
         Me.txtPrincipal.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtPrincipal.Location = New System.Drawing.Point(136, 4)
         Me.txtPrincipal.Name = "txtPrincipal"
@@ -537,7 +537,7 @@ Partial Class frmFixedSA_Backup
         'txtExtraAmount
         '
         Me.txtExtraAmount.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtExtraAmount.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Currency
+        Me.txtExtraAmount.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Currency_
         Me.txtExtraAmount.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtExtraAmount.Location = New System.Drawing.Point(136, 96)
         Me.txtExtraAmount.Name = "txtExtraAmount"

@@ -19,9 +19,8 @@ Public Class Helper
                 lngWndHandle = objProcess.Handle.ToInt32
                 objProcess.Close()
                 objProcess.Dispose()
-                ' The first match ends the search, and the result is False whether or not a match
-                ' exists.
-                Return False
+                ' The first match ends the search: a process of that name is running.
+                Return True
             End If
         Next
 
@@ -38,6 +37,7 @@ Public Class Helper
         For Each objProcess In objProcesses
             If UCase(objProcess.ProcessName) = UCase(argStrAppToFind) Then
                 lngWndHandle = objProcess.Handle.ToInt32
+                objProcess.Kill()
                 objProcess.Dispose()
             End If
         Next

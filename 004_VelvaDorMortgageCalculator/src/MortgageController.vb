@@ -105,7 +105,7 @@ Public Class MortgageController
         ShowARMStandAlone()
     End Sub
     Public Shared Sub ShowCalc(ByVal sender As Object, ByVal e As EventArgs)
-        Shell("Calc")
+        Shell("calc")
     End Sub
     Private Shared Sub ExitProgram(ByVal sender As Object, ByVal e As EventArgs)
         Application.Exit()

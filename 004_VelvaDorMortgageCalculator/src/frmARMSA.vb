@@ -188,11 +188,11 @@ Public Class frmARMSA
         Dim ExcelCellRowIndex As Short = 44
 
         ' Writes one rate per year in blocks of 12 rows down column R, starting at row 44: month
-        ' 12 fills R44 to R56, month 24 fills R56 to R68, up to month 360.
-        For MonthLoopIndex As Integer = 1 To 360
+        ' 12 fills R44 to R55, month 24 fills R56 to R67, up to the loan's last month.
+        For MonthLoopIndex As Integer = 1 To _arm.LoanTermMonths
             If (MonthLoopIndex Mod 12) = 0 Then
                 StartingRate = _arm.Rates(MonthLoopIndex)
-                excel.SetCellRanges("R" & ExcelCellRowIndex, "R" & (ExcelCellRowIndex + 12), StartingRate)
+                excel.SetCellRanges("R" & ExcelCellRowIndex, "R" & (ExcelCellRowIndex + 11), StartingRate)
                 ExcelCellRowIndex += 12
             End If
         Next

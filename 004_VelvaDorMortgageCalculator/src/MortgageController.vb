@@ -108,12 +108,17 @@ Public Class MortgageController
         Shell("calc")
     End Sub
     Private Shared Sub ExitProgram(ByVal sender As Object, ByVal e As EventArgs)
+        ' The icon leaves the tray with the program.
+        trayicon.Dispose()
         Application.Exit()
+        ' Under Mono the Exit above ends only the innermost message loop while a calculator is
+        ' open, so the process ends here.
+        Environment.Exit(0)
     End Sub
     Private Shared Sub DisposeAndInstiate(ByVal frm As Form)
-        ' Only one calculator form is kept; the previous one is disposed before the new one takes
-        ' its place.
-        If Not curForm Is Nothing Then curForm.Dispose()
+        ' Only one calculator form is kept; the previous one is closed before the new one takes
+        ' its place, and its modal loop ends once control returns to it.
+        If Not curForm Is Nothing Then curForm.Close()
         curForm = frm
         ' Modal, so this returns only when the form closes.
         frm.ShowDialog()

@@ -5,14 +5,14 @@
 Public Class frmUpdateAvailable
     Inherits System.Windows.Forms.Form
 
-    Public WithEvents LinkLabel1 As New LinkLabel With {.Text = "Version 0.0.0 is available. Click here to download it.", .Location = New Point(12, 20), .Size = New Size(300, 20)}
-    Public WithEvents cmdCancel As New Button With {.Text = "Cancel", .Location = New Point(237, 55), .DialogResult = DialogResult.Cancel}
+    Public WithEvents LinkLabel1 As New LinkLabel With {.Text = "Version 0.0.0 is available. Click here to download it.", .Location = New Point(12, 20), .Size = New Size(330, 20)}
+    Public WithEvents cmdCancel As New Button With {.Text = "Cancel", .Location = New Point(267, 55), .DialogResult = DialogResult.Cancel}
     Public UpdateFileLocation As String
 
     Public Sub New()
         MyBase.New()
         Text = "Update Available"
-        ClientSize = New Size(324, 90)
+        ClientSize = New Size(354, 90)
         FormBorderStyle = FormBorderStyle.FixedDialog
         StartPosition = FormStartPosition.CenterScreen
         CancelButton = cmdCancel

@@ -120,8 +120,9 @@ Public Class MortgageController
         ' its place, and its modal loop ends once control returns to it.
         If Not curForm Is Nothing Then curForm.Close()
         curForm = frm
-        ' Modal, so this returns only when the form closes.
+        ' Modal, so this returns only when the form closes; then it is disposed.
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
     Public Shared Sub DisposeForm(ByVal sender As Object, ByVal e As EventArgs)
         If Not curForm Is Nothing Then curForm.Dispose()

@@ -207,7 +207,9 @@ Namespace Infragistics.Win.UltraWinExplorerBar
         Friend Sub Changed()
             If Not IsHandleCreated Then Return
             SuspendLayout()
-            Controls.Clear()
+            Do While Controls.Count > 0
+                Controls(0).Dispose()
+            Loop
             If Appearance.BackColor <> Color.Empty Then BackColor = Appearance.BackColor
             Dim width As Integer = ClientSize.Width - SystemInformation.VerticalScrollBarWidth
             Dim y As Integer = Margins.Top

@@ -21,10 +21,16 @@ Public Class ARMTests
     <Fact>
     Public Sub StableKeepsTheRate()
         Using form As frmARMSA = CalculatorTests.Shown(Of frmARMSA)()
+            CalculatorTests.Tabs(form).SelectedIndex = 1
+            Assert.True(form.CalculateResults())
             Scenario(form, "rdoStable").Checked = True
             Assert.True(form.CalculateResults())
             Assert.Equal(0.06 / 12, CDbl(form.ARMMortgageObject.Rates(360)), 10)
             Assert.Equal("$393.31", form.txtWOEPMonthlyPayments.Text)
+            ' The second schedule shows in a grid that lies within its tab.
+            Dim grid As DataGrid = form.grdAmortizationSchedule
+            Assert.Equal(10, grid.VisibleColumnCount)
+            Assert.True(grid.Parent.Parent.ClientRectangle.Contains(grid.Bounds))
         End Using
     End Sub
 

@@ -54,12 +54,17 @@ Public Class CalculatorTests
     <Fact>
     Public Sub ExtraMonthlyPaymentShortensTheLoan()
         Using form As frmFixedSA = Shown(Of frmFixedSA)()
+            Tabs(form).SelectedIndex = 1
+            Assert.True(form.CalculateResults())
             form.txtExtraAmount.Text = "100"
             Assert.True(form.CalculateResults())
             Assert.Equal("$493.31", form.txtWEPMonthlyPayments.Text)
             Dim payments As Integer = CInt(form.txtWEPNumberOfPayments.Text)
             Assert.InRange(payments, 200, 359)
-            Assert.Equal(payments, CType(form.grdAmortizationSchedule.DataSource, DataSet).Tables("amortization").Rows.Count)
+            ' The grid shows the second schedule's rows, with its columns.
+            Dim grid As DataGrid = form.grdAmortizationSchedule
+            Assert.Equal(payments, grid.BindingContext(grid.DataSource, grid.DataMember).Count)
+            Assert.Equal(9, grid.VisibleColumnCount)
             Assert.True(CDbl(form.txtWEPInterestSavings.Text) > 0)
         End Using
     End Sub

@@ -20,18 +20,24 @@ Public Class MortgageTests
         Assert.False(fixedLoan.LastPayment(1000, 393.31))
     End Sub
 
-    <Fact>
-    Public Sub ScheduleTotalsMatchItsRows()
+    <Theory>
+    <InlineData(65600, 0)>
+    <InlineData(65600, 100)>
+    <InlineData(80000, 100)>
+    Public Sub ScheduleTotalsMatchItsRowsAndEndAtZero(ByVal amount As Double, ByVal extra As Double)
         Dim fixedLoan As Mortgage = Loan()
+        fixedLoan.OriginalPrincipalAmount = amount
+        fixedLoan.ExtraPaymentAmount = extra
+        fixedLoan.ExtraPaymentFrequency = Mortgage.PaymentFrequencyEnum.Monthly
         Dim table As DataTable = fixedLoan.AmmortizationSchedule().Tables("amortization")
         Dim principal As Double = 0, interest As Double = 0
         For Each row As DataRow In table.Rows
             principal += CDbl(row("Principal"))
             interest += CDbl(row("Interest"))
         Next
-        Assert.Equal(65600.0, principal, 6)
+        Assert.Equal(amount, principal, 6)
         Assert.Equal(interest, fixedLoan.TotalInterest, 6)
-        Assert.Equal(principal + interest, fixedLoan.TotalPayments, 6)
+        Assert.Equal(amount + interest, fixedLoan.TotalPayments, 6)
         Assert.Equal(table.Rows.Count, fixedLoan.NumberOfPayments)
         Assert.Equal(0.0, CDbl(table.Rows(table.Rows.Count - 1)("Balance")), 6)
     End Sub

@@ -737,18 +737,8 @@ Public Class Mortgage
 				' The final row pays the remaining balance plus this month's interest instead of
 				' the scheduled payment.
 				CurTotalPayment = CurPrincipal + CurInterestPayment
+				'the last payment pays off what remains, so the balance ends at zero
 				newBalance = CurPrincipal
-
-				'make sure you add the last payment to reduce balance to zero
-				If _extraPaymentAmount <> 0 Then
-					If _extraPaymentFrequency = PaymentFrequencyEnum.Monthly Then
-						newBalance += ExtraPaymentAmount
-					Else
-						' A yearly extra payment lands in months 12, 24, 36 and so on, counted
-						' from the loan start.
-						If count Mod 12 = 0 Then newBalance += ExtraPaymentAmount
-					End If
-				End If
 				CurPrincipal -= newBalance
 			Else
 
@@ -781,6 +771,8 @@ Public Class Mortgage
 					End If
 				End If
 
+				' No more principal is paid than what remains, so the balance ends at zero.
+				If newBalance > CurPrincipal Then newBalance = CurPrincipal
 				'Determine Amount of unpaid balance
 				CurPrincipal -= newBalance
 			End If

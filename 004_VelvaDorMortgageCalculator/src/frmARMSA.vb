@@ -43,8 +43,7 @@ Public Class frmARMSA
             Me.chartMortgage.Data.DataSource = Nothing
 
             dsMortgage = _arm.AmmortizationSchedule()
-            Me.grdAmortizationSchedule.DataSource = dsMortgage
-            Me.grdAmortizationSchedule.DataMember = "amortization"
+            Me.grdAmortizationSchedule.SetDataBinding(dsMortgage, "amortization")
 
             Me.chartMortgage.Data.DataSource = dsMortgage.Tables("chart")
             Me.chartMortgage.Data.DataBind()

@@ -186,8 +186,7 @@ Partial Public Class frmFixedSA
             ' need its "amortization" and "chart" tables.
             ds = CType(_fixed.AmmortizationSchedule, EvbeVex.dsPropertyMortgage)
 
-            grdAmortizationSchedule.DataSource = ds
-            grdAmortizationSchedule.DataMember = "amortization"
+            grdAmortizationSchedule.SetDataBinding(ds, "amortization")
             chartMortgage.Data.DataSource = ds.Tables("chart")
             chartMortgage.Data.DataBind()
 

@@ -178,7 +178,20 @@ Namespace Infragistics.Win.UltraWinDock
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
+        ''' <summary>
+        ''' The tabs are built once the host is created, so that the panes' controls keep the sizes
+        ''' that all of the designer code gives them (a derived form's too) until they fill their tabs.
+        ''' </summary>
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            If HostControl Is Nothing OrElse HostControl.IsHandleCreated Then
+                BuildTabs(Me, EventArgs.Empty)
+            Else
+                RemoveHandler HostControl.HandleCreated, AddressOf BuildTabs
+                AddHandler HostControl.HandleCreated, AddressOf BuildTabs
+            End If
+        End Sub
+
+        Private Sub BuildTabs(ByVal sender As Object, ByVal e As EventArgs)
             For Each area As DockAreaPane In DockAreas
                 area.BuildTabs()
             Next

@@ -71,8 +71,11 @@ Public Class Helper
             Dim objType As Type = obj.GetType
             Dim ser2 As New XmlSerializer(objType)
             Dim stream As FileStream = New FileStream(filename, FileMode.Open) 'application settings filename
-            s = ser2.Deserialize(stream)
-            stream.Close()
+            Try
+                s = ser2.Deserialize(stream)
+            Finally
+                stream.Close()
+            End Try
             stream = Nothing
             Return s
         End If

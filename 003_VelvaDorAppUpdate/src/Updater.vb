@@ -4,7 +4,7 @@ Imports System.Configuration.ConfigurationSettings
 
 Public Class Updater
     ' The configuration's UpdateFileLoc, when present, points the check elsewhere.
-    Private Shared UpdateFileLoc As String = If(AppSettings.Item("UpdateFileLoc"), "http://updates.example/appupdates/mortgagecalculator/updateconfig.xml")
+    Private Shared UpdateFileLoc As String = If(AppSettings.Item("UpdateFileLoc"), "https://updates.example/appupdates/mortgagecalculator/updateconfig.xml")
 
 
     Public Shared Function CheckUpdates(ByVal path As String) As Boolean
@@ -57,8 +57,8 @@ Public Class Updater
 
     Public Shared Function UpdateVersionIsGreater(ByVal UpdateVersion As String, ByVal AppVersion As String) As Boolean
 
-        Dim mudversion As Integer = CInt(Replace(UpdateVersion, ".", ""))
-        Dim mappversion As Integer = CInt(Replace(AppVersion, ".", ""))
+        Dim mudversion As Version = New Version(UpdateVersion)
+        Dim mappversion As Version = New Version(AppVersion)
 
         If mudversion > mappversion Then
             Return True

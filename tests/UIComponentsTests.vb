@@ -20,6 +20,8 @@ Public Class UIComponentsTests
         Assert.Equal("", Box(RDataType.String_, "").getValue)
         Assert.Null(Box(RDataType.Date_, "").getValue)
         Assert.Equal(0, Box(RDataType.Currency_, "").getValue)
+        ' A list box with no selected item.
+        Assert.Equal("", New RListBox With {.DataType = RDataType.Double_}.getValue)
     End Sub
 
     <Fact>
@@ -30,6 +32,10 @@ Public Class UIComponentsTests
         Dim rate As Object = Box(RDataType.Percentage_, "15")
         GUIControlCommonMethods.FormatObject(rate)
         Assert.Equal("15.00%", rate.Text)
+        ' A combo box's getValue is a fraction already.
+        Dim comboRate As Object = New RComboBox With {.DataType = RDataType.Percentage_, .Text = "12.5"}
+        GUIControlCommonMethods.FormatObject(comboRate)
+        Assert.Equal("12.50%", comboRate.Text)
     End Sub
 
     <Fact>

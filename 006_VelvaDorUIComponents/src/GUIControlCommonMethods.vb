@@ -59,7 +59,7 @@ Public Class GUIControlCommonMethods
     End Sub
 
     ''' <summary>
-    ''' Only the digits 0 to 9 pass; backspace is not exempt here.
+    ''' Only backspace and the digits 0 to 9 pass.
     ''' </summary>
     Private Shared Sub AllowInteger(ByRef e As System.Windows.Forms.KeyPressEventArgs)
 
@@ -69,7 +69,7 @@ Public Class GUIControlCommonMethods
         'Initialize variables
         keyAscii = Asc(e.KeyChar)
         Select Case keyAscii
-
+            Case 8 'Backspace
             Case 48 To 57 'Number
             Case Else
                 keyAscii = 0
@@ -116,7 +116,8 @@ Public Class GUIControlCommonMethods
                         ' one get no leading zero.
                         obj.text = FormatCurrency(obj.text, 2, TriState.False, TriState.UseDefault, TriState.UseDefault)
                     Case Enumerations.RDataType.Percentage_
-                        If obj.getValue > 0 Then
+                        ' An RComboBox's getValue is already a fraction, so only other controls divide.
+                        If obj.getValue > 0 And Not TypeOf obj Is RComboBox Then
                             obj.text = obj.getValue / 100
                         End If
                         ' The "%" format multiplies by 100, so 0.125 shows as "12.50%".

@@ -10,9 +10,9 @@ Public Class RListBox
     Private mTextChanged As Boolean
     Public ReadOnly Property getValue() As Object Implements iCommonControl.getValue
         Get
-            ' Requires a selected item. An empty entry is returned as text, whatever the data
+            ' No selected item, or an empty entry, is returned as empty text, whatever the data
             ' type.
-            If Me.SelectedItem.ToString() <> "" Then
+            If Convert.ToString(Me.SelectedItem) <> "" Then
                 If mDataType = RDataType.Double_ Then
                     Return Double.Parse(Me.SelectedItem.ToString)
                 ElseIf mDataType = RDataType.Currency_ Then
@@ -27,7 +27,7 @@ Public Class RListBox
                     Return Me.SelectedItem.ToString
                 End If
             Else
-                Return Me.SelectedItem.ToString
+                Return Convert.ToString(Me.SelectedItem)
             End If
 
         End Get

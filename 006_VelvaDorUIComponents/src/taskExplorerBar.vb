@@ -332,7 +332,7 @@ Public Class taskExplorerBar
         item.Settings.Indent = 0
         item.Settings.AppearancesSmall.Appearance.FontData.Bold = Infragistics.Win.DefaultableBoolean.True
         ' Separator Item
-        item = group.Items.Add("Separator1", "")
+        item = group.Items.Add("Separator2", "")
         item.Settings.Style = Infragistics.Win.UltraWinExplorerBar.ItemStyle.Separator
         ' LeaseAgreement Item
         item = group.Items.Add("LeaseAgreement", "Lease Agreement")

@@ -76,7 +76,9 @@ Namespace Infragistics.Win.UltraWinExplorerBar
             mBar = bar
         End Sub
 
+        ''' <summary>A key is held once in a group, as in any keyed collection.</summary>
         Public Overloads Function Add(ByVal key As String, ByVal text As String) As UltraExplorerBarItem
+            If Exists(Function(other) other.Key = key) Then Throw New ArgumentException("Key already exists: " & key)
             Dim item As New UltraExplorerBarItem(key, text)
             MyBase.Add(item)
             mBar.Changed()

@@ -40,6 +40,7 @@ Public Class ExcelTests
         Dim exporter As New ExcelExporter("test_new.xls", "newtemplate.xls")
         exporter.SetCellRanges("R44", "R46", 0.05)
         exporter.FindAndReplaceCellValue("chk_Interest_Only", "1")
+        exporter.FindAndReplaceCellValue("no such text", "2")
         exporter.Show()
 
         Dim sheet As ISheet = Saved("test_new.xls").GetSheetAt(0)

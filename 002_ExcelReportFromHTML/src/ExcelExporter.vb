@@ -16,10 +16,9 @@ Public Class ExcelExporter
     End Sub
 
     Public Sub FindAndReplaceCellValue(ByVal SearchTerm As String, ByVal ReplacementValue As String)
-        ' Only the first match changes; with no match, Find returns Nothing and the next line
-        ' throws.
+        ' Only the first match changes; with no match, Find returns Nothing and nothing changes.
         Dim searchRng As Excel.Range = xlsApp.Cells.Find(What:=SearchTerm)
-        searchRng.Cells.Value = ReplacementValue
+        If searchRng IsNot Nothing Then searchRng.Cells.Value = ReplacementValue
         searchRng = Nothing
     End Sub
     Public Sub SetCellByCellName(ByVal CellName As String, ByVal Value As String)

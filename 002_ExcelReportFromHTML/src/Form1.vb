@@ -20,8 +20,8 @@ Public Class Form1
 
         ' Create title
         b.Append("<TABLE Border=1 ID=""Table1"">")
-        b.Append("<TR><TD ColSpan=4><Font Size=5>Emp Info Report</Font></TD><TR>")
-        b.Append("<TR><TH>Emp No</TH><TH>Emp Name</TH><TH>Salary</TH><TH>Dept Id</TH><TH></TR>")
+        b.Append("<TR><TD ColSpan=4><Font Size=5>Emp Info Report</Font></TD></TR>")
+        b.Append("<TR><TH>Emp No</TH><TH>Emp Name</TH><TH>Salary</TH><TH>Dept Id</TH></TR>")
 
         ' Runs 11 times, count 0 to 10; row 3 gets salary 30 and dept 6.
         For count = 0 To 10
@@ -30,7 +30,7 @@ Public Class Form1
                 "<TD>Employe" & count & "</TD>" & _
                 "<TD>" & 10 * count & "</TD>" & _
                 "<TD>" & 2 * count & "</TD>" & _
-                "<TD></TR>")
+                "</TR>")
         Next
         b.Append("</TABLE>")
 
@@ -52,6 +52,8 @@ Public Class Form1
         Dim myStream As StreamReader
         If System.IO.File.Exists("template.xls") Then
             myStream = File.OpenText("template.xls")
+        Else
+            Exit Sub
         End If
 
 

@@ -53,8 +53,8 @@ namespace VelvaDor
 				} catch (Exception ex) {
 					throw ex;
 				} finally {
-					ds.EnforceConstraints = true;
 					oConn.Close();
+					ds.EnforceConstraints = true;
 				}
 			}
 			/// <summary>

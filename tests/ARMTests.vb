@@ -50,7 +50,8 @@ Public Class ARMTests
     Public Sub ExportWritesTheYearlyRatesDownColumnR()
         Using form As frmARMSA = CalculatorTests.Shown(Of frmARMSA)("15")
             form.cmdExportToExcel.PerformClick()
-            Dim sheet As NPOI.SS.UserModel.ISheet = CalculatorTests.Newest("ARM_*.xls").GetSheetAt(0)
+            Dim book As NPOI.HSSF.UserModel.HSSFWorkbook = CalculatorTests.Newest("ARM_*.xls")
+            Dim sheet As NPOI.SS.UserModel.ISheet = book.GetSheetAt(0)
             For month As Integer = 12 To 180 Step 12
                 For row As Integer = 43 + month - 12 To 43 + month - 1
                     Assert.Equal(CDbl(form.ARMMortgageObject.Rates(month)), sheet.GetRow(row).GetCell(17).NumericCellValue, 10)
@@ -58,6 +59,8 @@ Public Class ARMTests
             Next
             Assert.Null(sheet.GetRow(43 + 180))
             Assert.Equal(15.0, sheet.GetRow(8).GetCell(4).NumericCellValue)
+            ' The initial rate term goes in years, as typed.
+            Assert.Equal(3.0, ExcelTests.Named(book, "initial_rate_term").NumericCellValue)
         End Using
     End Sub
 End Class

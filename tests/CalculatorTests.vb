@@ -66,6 +66,10 @@ Public Class CalculatorTests
             Assert.Equal(payments, grid.BindingContext(grid.DataSource, grid.DataMember).Count)
             Assert.Equal(9, grid.VisibleColumnCount)
             Assert.True(CDbl(form.txtWEPInterestSavings.Text) > 0)
+            ' Clearing the extra amount calculates without it.
+            form.txtExtraAmount.Text = ""
+            Assert.True(form.CalculateResults())
+            Assert.Equal("", form.txtWEPNumberOfPayments.Text)
         End Using
     End Sub
 
@@ -103,7 +107,15 @@ Public Class CalculatorTests
 
     <Fact>
     Public Sub ExportWritesTheLoanToADatedCopy()
+        For Each old As String In Directory.GetFiles(Application.StartupPath, "fixed_rate_*.xls")
+            File.Delete(old)
+        Next
         Using form As frmFixedSA = Shown(Of frmFixedSA)()
+            ' Invalid input exports nothing.
+            form.txtPrincipal.Text = ""
+            form.cmdExportToExcel.PerformClick()
+            Assert.Empty(Directory.GetFiles(Application.StartupPath, "fixed_rate_*.xls"))
+            form.txtPrincipal.Text = "65600"
             form.cmdExportToExcel.PerformClick()
         End Using
         Assert.Equal(65600.0, ExcelTests.Named(Newest("fixed_rate_*.xls"), "loan_amount").NumericCellValue)

@@ -20,15 +20,24 @@ Public Class MortgageTests
         Assert.False(fixedLoan.LastPayment(1000, 393.31))
     End Sub
 
+    ''' <summary>Mortgage, and the earlier loan models kept beside it, on the same fixed loan.</summary>
     <Theory>
-    <InlineData(65600, 0)>
-    <InlineData(65600, 100)>
-    <InlineData(80000, 100)>
-    Public Sub ScheduleTotalsMatchItsRowsAndEndAtZero(ByVal amount As Double, ByVal extra As Double)
-        Dim fixedLoan As Mortgage = Loan()
+    <InlineData("Mortgage", 65600, 0)>
+    <InlineData("Mortgage", 65600, 100)>
+    <InlineData("Mortgage", 80000, 100)>
+    <InlineData("Mortgage2", 65600, 100)>
+    <InlineData("Mortgage2", 80000, 100)>
+    <InlineData("Mortgage_Backup", 65600, 100)>
+    <InlineData("Mortgage_Backup", 80000, 100)>
+    Public Sub ScheduleTotalsMatchItsRowsAndEndAtZero(ByVal model As String, ByVal amount As Double, ByVal extra As Double)
+        Dim fixedLoan As Object = Activator.CreateInstance(GetType(Mortgage).Assembly.GetType("VelvaDor.MortgageCalculator." & model))
         fixedLoan.OriginalPrincipalAmount = amount
+        fixedLoan.InitialInterestRate = 6
+        fixedLoan.LoanTermMonths = 360
+        fixedLoan.LoanStartDate = #1/1/2027#
+        fixedLoan.LoanType = CInt(Mortgage.LoanTypeEnum.Fixed)
         fixedLoan.ExtraPaymentAmount = extra
-        fixedLoan.ExtraPaymentFrequency = Mortgage.PaymentFrequencyEnum.Monthly
+        Assert.True(fixedLoan.Valid())
         Dim table As DataTable = fixedLoan.AmmortizationSchedule().Tables("amortization")
         Dim principal As Double = 0, interest As Double = 0
         For Each row As DataRow In table.Rows

@@ -527,13 +527,13 @@ Public Class Mortgage2
 
     End Function
     ''' <summary>
-    ''' _rates is indexed for every loan type, so it must hold entry curTermMonths even for fixed
-    ''' loans. Their interest uses _periodicRate and ignores that entry.
+    ''' ARM interest reads entry curTermMonths of _rates, which Valid fills for ARM loans only;
+    ''' fixed and custom loans use _periodicRate.
     ''' </summary>
     Public Function InterestPaymentByPeriodicRate(ByVal RemainingBalance As Double, ByVal curTermMonths As Integer) As Double
         Dim curRate As Double
-        curRate = CType(_rates(curTermMonths), Double)
         If Me._loanType = LoanTypeEnum.ARM Then
+            curRate = CType(_rates(curTermMonths), Double)
             Return curRate * RemainingBalance
         Else
             Return _periodicRate * RemainingBalance
@@ -606,8 +606,8 @@ Public Class Mortgage2
                     End If
                 End If
 
-                ' An extra payment added here can push the balance below zero; the check at the
-                ' end of the loop then stops the schedule.
+                ' No more principal is paid than what remains, so the balance ends at zero.
+                If PrincipalPaidPerPeriod > RemainingBalance Then PrincipalPaidPerPeriod = RemainingBalance
                 RemainingBalance -= PrincipalPaidPerPeriod
 
             Else
@@ -635,6 +635,7 @@ Public Class Mortgage2
                     End If
                 End If
 
+                If PrincipalPaidPerPeriod > RemainingBalance Then PrincipalPaidPerPeriod = RemainingBalance
                 RemainingBalance -= PrincipalPaidPerPeriod
             End If
 
@@ -652,7 +653,7 @@ Public Class Mortgage2
             dt.Item("MonthNumber") = i
             dt.Item("Month") = MonthName(curMonth, True) & " " & CType(CurYear, String)
             ' Stores an annual fraction, not a percent: 0.005 a month is written as 0.06.
-            dt.Item("Rate") = _rates(i) * 12
+            If _loanType = LoanTypeEnum.ARM Then dt.Item("Rate") = _rates(i) * 12
             dt.Item("Principal") = PrincipalPaidPerPeriod
             dt.Item("Interest") = curInterestPayment
             dt.Item("Balance") = RemainingBalance

@@ -55,7 +55,8 @@ Public Class MortgageInstaller
             ' Fills mFramePath with the runtime directory, where ngen.exe is looked up; the buffer
             ' holds up to 1024 characters.
             GetCORSystemDirectory(mFramePath, mFramePath.Capacity, ngenfilesize)
-            Dim strAppPath As String = Application.StartupPath & "\"
+            ' The installed files are beside the assembly being installed, not the setup host.
+            Dim strAppPath As String = IO.Path.GetDirectoryName(Me.Context.Parameters(ASSEMBLYPATH_STATENAME)) & "\"
 
             mcolFileList.Add(strAppPath & "EvbeVex.dll")
             mcolFileList.Add(strAppPath & "VelvaDor.Common.dll")
@@ -87,6 +88,7 @@ Public Class MortgageInstaller
             Dim proc As Process = Process.Start(ngenstartinfo)
             ' Waiting keeps the ngen runs one at a time.
             proc.WaitForExit()
+            proc.Dispose()
         Catch ex As Exception
             Trace.WriteLine(ex.ToString)
         End Try

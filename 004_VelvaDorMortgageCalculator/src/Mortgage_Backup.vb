@@ -466,6 +466,8 @@ Public Class Mortgage_Backup
 						If count Mod 12 = 0 Then newBalance += ExtraPaymentAmount
 					End If
 				End If
+				' No more principal is paid than what remains, so the balance ends at zero.
+				If newBalance > CurPrincipal Then newBalance = CurPrincipal
 				CurPrincipal -= newBalance
 			Else
 				CurTotalPayment = CurPayment
@@ -488,6 +490,7 @@ Public Class Mortgage_Backup
 					End If
 				End If
 
+				If newBalance > CurPrincipal Then newBalance = CurPrincipal
 				'Determine Amount of unpaid balance
 				CurPrincipal -= newBalance
 			End If

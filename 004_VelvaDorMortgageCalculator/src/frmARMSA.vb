@@ -165,7 +165,7 @@ Public Class frmARMSA
             excel.SetCellByCellName("monthlyPMI", _arm.MonthlyPMI)
 
             'Add changes according to new report (Jira Issue MAR-64 )
-            excel.SetCellByCellName("initial_rate_term", _arm.InitialRateTerm)
+            excel.SetCellByCellName("initial_rate_term", _arm.InitialRateTerm / 12)
             excel.SetCellByCellName("years_between_rate_adj", _arm.MonthsBetweenRateAdjustments / 12)
             excel.SetCellByCellName("rate_margin", _arm.RateMargin / 100)
             excel.SetCellByCellName("max_interest_rate", _arm.MaxInterestRate / 100)

@@ -97,7 +97,7 @@ Partial Public Class frmFixedSA
         End If
 
         'load custom docking settings
-        Dim fi1 As New FileInfo(ultraDocManagerFileName)
+        Dim fi1 As New FileInfo(customUltraDocManagerFileName)
         If fi1.Exists Then
             DockLayoutManager.LoadLayout(customUltraDocManagerFileName, UltraDockManager1)
         End If
@@ -254,17 +254,17 @@ Partial Public Class frmFixedSA
             If Not txtExtraAmount.TextLength = 0 Then
                 frmFixedSAErrorProvider.SetError(txtExtraAmount, "Please provide a valid Extra Amount")
                 Return False
-            Else
-                'Check if there are extra payments then force them to set the Frequency else throw an error
-                If _fixed.ExtraPaymentAmount <> 0 Then
+            End If
+        Else
+            'Check if there are extra payments then force them to set the Frequency else throw an error
+            If txtExtraAmount.getValue <> 0 And cboExtraFrequency.Text <> "Monthly" And cboExtraFrequency.Text <> "Yearly" Then
 
-                    'Change the background color just to make it noticable for the user
-                    cboExtraFrequency.BackColor = Color.LightGoldenrodYellow
-                    cboExtraFrequency.Focus()
-                    frmFixedSAErrorProvider.SetError(cboExtraFrequency, "Please choose a payment frequency")
-                    MsgBox("Please choose a payment frequency such as Monthly or Yearly" & ControlChars.NewLine & "for the Extra Payment Amount of " & Format(_fixed.ExtraPaymentAmount, "$###,###,###.00") & " that you have indicated.", , "Fixed Rate Mortgage - Invalid Field")
-                    Return False
-                End If
+                'Change the background color just to make it noticable for the user
+                cboExtraFrequency.BackColor = Color.LightGoldenrodYellow
+                cboExtraFrequency.Focus()
+                frmFixedSAErrorProvider.SetError(cboExtraFrequency, "Please choose a payment frequency")
+                MsgBox("Please choose a payment frequency such as Monthly or Yearly" & ControlChars.NewLine & "for the Extra Payment Amount of " & Format(txtExtraAmount.getValue, "$###,###,###.00") & " that you have indicated.", , "Fixed Rate Mortgage - Invalid Field")
+                Return False
             End If
         End If
 
@@ -362,7 +362,7 @@ Partial Public Class frmFixedSA
 
     Public Overridable Sub ExportToExcel()
         'Gatekeeper assertion for calculate
-        CalculateResults()
+        If Not CalculateResults() Then Exit Sub
         Dim cleanFileName As String
         ' Slashes and colons from the current date/time text are not allowed in Windows file
         ' names, so they become underscores.

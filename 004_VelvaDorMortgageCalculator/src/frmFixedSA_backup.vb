@@ -113,9 +113,8 @@ Public Class frmFixedSA_Backup
             '  current UltraDockManager settings.
             DockLayoutManager.SaveLayout(ultraDocManagerFileName, UltraDockManager1)
         End If
-        ' A fresh FileInfo is needed because the first one holds the Exists state from when it was
-        ' created and would not see the file just written.
-        fileInfo = New IO.FileInfo(ultraDocManagerFileName)
+        ' The user's saved layout, when there is one, is applied over the default.
+        fileInfo = New IO.FileInfo(customUltraDocManagerFileName)
 
         If fileInfo.Exists = True Then
             '  If the file was already present, use it to set the layout

@@ -257,7 +257,7 @@ Partial Public Class frmFixedSA
             End If
         Else
             'Check if there are extra payments then force them to set the Frequency else throw an error
-            If txtExtraAmount.getValue <> 0 And cboExtraFrequency.Text <> "Monthly" And cboExtraFrequency.Text <> "Yearly" Then
+            If CDbl(txtExtraAmount.getValue) <> 0 And cboExtraFrequency.Text <> "Monthly" And cboExtraFrequency.Text <> "Yearly" Then
 
                 'Change the background color just to make it noticable for the user
                 cboExtraFrequency.BackColor = Color.LightGoldenrodYellow

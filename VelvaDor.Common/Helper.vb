@@ -9,7 +9,7 @@ Imports System.Xml.Serialization
 Public Class Helper
 
     Public Shared Function ActivatePrevInstance(ByVal argStrAppToFind As String) As Boolean
-        Dim objProcess As New Process()
+        Dim objProcess As Process
         Dim objProcesses() As System.Diagnostics.Process = Process.GetProcesses()
         Dim lngWndHandle As Long
 
@@ -30,7 +30,7 @@ Public Class Helper
     End Function
 
     Public Shared Sub CloseAppInstance(ByVal argStrAppToFind As String)
-        Dim objProcess As New Process()
+        Dim objProcess As Process
         Dim objProcesses() As System.Diagnostics.Process = Process.GetProcesses()
         Dim lngWndHandle As Long
 
@@ -47,17 +47,16 @@ Public Class Helper
     Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
 
 #Region "XML SERIALIZATION"
-    Private Shared streamwriter As StreamWriter
+    Private Shared settingsWriter As StreamWriter
 
     Public Shared Sub SerializeAppSettings(ByVal obj As Object, ByVal objType As System.Type, ByVal filename As String)
         ' A Nothing object writes nothing and leaves any existing file untouched.
         If Not obj Is Nothing Then
             Dim ser As New XmlSerializer(objType)
             ' Creates the file or overwrites it completely.
-            streamwriter = New StreamWriter(filename) 'application settings filename
-            ser.Serialize(streamwriter, obj)
-            ser = Nothing
-            streamwriter.Close()
+            settingsWriter = New StreamWriter(filename) 'application settings filename
+            ser.Serialize(settingsWriter, obj)
+            settingsWriter.Close()
         End If
     End Sub
 
@@ -69,14 +68,13 @@ Public Class Helper
         If fi.Exists Then
             Dim s As Object
             Dim objType As Type = obj.GetType
-            Dim ser2 As New XmlSerializer(objType)
+            Dim ser As New XmlSerializer(objType)
             Dim stream As FileStream = New FileStream(filename, FileMode.Open) 'application settings filename
             Try
-                s = ser2.Deserialize(stream)
+                s = ser.Deserialize(stream)
             Finally
                 stream.Close()
             End Try
-            stream = Nothing
             Return s
         End If
         ' A missing file yields Nothing instead of an exception.

@@ -77,7 +77,7 @@ Partial Public Class RComboBox
 
     Private Sub RComboBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Leave
         ' Formatting runs before ValueChanged is raised, so listeners read the reformatted text.
-        GUIControlCommonMethods.FormatObject(CType(Me, Object))
+        GUIControlCommonMethods.FormatObject(Me)
         RaiseEvent ValueChanged()
     End Sub
 End Class

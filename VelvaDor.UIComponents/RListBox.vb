@@ -67,15 +67,14 @@ Public Class RListBox
 
     End Sub
 
-    Private Sub RTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
-        Dim obj As Object = Me
+    Private Sub RListBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
         ' Formatting runs before the event, so handlers read the formatted entry.
-        GUIControlCommonMethods.FormatObject(obj)
+        GUIControlCommonMethods.FormatObject(Me)
         RaiseEvent ValueChanged()
 
     End Sub
 
-    Private Sub RTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub RListBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Typed keys are checked only for currency.
         If Me.DataType = RDataType.Currency_ Then
             GUIControlCommonMethods.Validate(Me, e)

@@ -70,7 +70,6 @@ namespace VelvaDor
 					return oComm.ExecuteReader();
 				} catch (Exception ex) {
 					Interaction.MsgBox(ex.ToString());
-				} finally {
 				}
 				return null;
 			}
@@ -87,7 +86,6 @@ namespace VelvaDor
 						return true;
 				} catch (Exception ex) {
 					Interaction.MsgBox(ex.ToString());
-				} finally {
 				}
 				return false;
 			}

@@ -57,10 +57,10 @@ Public Class Updater
 
     Public Shared Function UpdateVersionIsGreater(ByVal UpdateVersion As String, ByVal AppVersion As String) As Boolean
 
-        Dim mudversion As Version = New Version(UpdateVersion)
-        Dim mappversion As Version = New Version(AppVersion)
+        Dim mUpdateVersion As Version = New Version(UpdateVersion)
+        Dim mAppVersion As Version = New Version(AppVersion)
 
-        If mudversion > mappversion Then
+        If mUpdateVersion > mAppVersion Then
             Return True
         Else
             Return False

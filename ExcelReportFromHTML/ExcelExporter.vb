@@ -1,18 +1,18 @@
 Public Class ExcelExporter
     Private xlsApp As Excel.Application = New Excel.ApplicationClass
-    Private wrksheet As Excel.Worksheet
+    Private worksheet As Excel.Worksheet
     Public fieldsToCalculate As New Collection
 
     Public Sub New(ByVal NewFileName As String, ByVal SourceFile As String)
-        Dim manualPath As String = System.Windows.Forms.Application.StartupPath & "\"
+        Dim startupPath As String = System.Windows.Forms.Application.StartupPath & "\"
         ' File.Copy below won't overwrite, so an earlier copy is removed first.
-        If System.IO.File.Exists(manualPath & _
-         NewFileName) Then System.IO.File.Delete(manualPath & _
+        If System.IO.File.Exists(startupPath & _
+         NewFileName) Then System.IO.File.Delete(startupPath & _
          NewFileName)
 
-        System.IO.File.Copy(SourceFile, manualPath & NewFileName)
-        xlsApp.Workbooks.Open(manualPath & NewFileName)
-        wrksheet = xlsApp.Worksheets(1)
+        System.IO.File.Copy(SourceFile, startupPath & NewFileName)
+        xlsApp.Workbooks.Open(startupPath & NewFileName)
+        worksheet = xlsApp.Worksheets(1)
     End Sub
 
     Public Sub FindAndReplaceCellValue(ByVal SearchTerm As String, ByVal ReplacementValue As String)
@@ -22,10 +22,10 @@ Public Class ExcelExporter
         searchRng = Nothing
     End Sub
     Public Sub SetCellByCellName(ByVal CellName As String, ByVal Value As String)
-        wrksheet.Range(CellName).Value = Value
+        worksheet.Range(CellName).Value = Value
     End Sub
     Public Sub SetCellRanges(ByVal CellStart As String, ByVal CellEnd As String, ByVal Value As Object)
-        wrksheet.Range(CellStart, CellEnd).Value = Value
+        worksheet.Range(CellStart, CellEnd).Value = Value
     End Sub
 
     Public Sub Show()
@@ -33,14 +33,14 @@ Public Class ExcelExporter
         xlsApp.AddIns("analysis toolpak").Installed = False
         xlsApp.AddIns("analysis toolpak").Installed = True
 
-        Dim fieldstoProcess As String
-        For Each fieldstoProcess In fieldsToCalculate
-            wrksheet.Range(fieldstoProcess).Calculate()
+        Dim fieldToProcess As String
+        For Each fieldToProcess In fieldsToCalculate
+            worksheet.Range(fieldToProcess).Calculate()
         Next
         xlsApp.Visible = True
 
         ' Excel stays open for the user; this object is unusable afterwards.
         xlsApp = Nothing
-        wrksheet = Nothing
+        worksheet = Nothing
     End Sub
 End Class

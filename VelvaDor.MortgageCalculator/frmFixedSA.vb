@@ -12,9 +12,9 @@ Partial Public Class frmFixedSA
     Dim _loantype As Mortgage.LoanTypeEnum
     Private _fixed As New Mortgage
     Dim memoryStream As MemoryStream
-    Private ultraDocManagerFileName As String = "RETB." + Me.GetType().ToString() + ".udm"
-    Private customUltraDocManagerFileName As String = "RETB." + Me.GetType().ToString() + ".custom.udm"
-    Dim ms As New MortgageSerializer
+    Private ultraDockManagerFileName As String = "RETB." + Me.GetType().ToString() + ".udm"
+    Private customUltraDockManagerFileName As String = "RETB." + Me.GetType().ToString() + ".custom.udm"
+    Dim mSerializer As New MortgageSerializer
 
     Public WithEvents UltraDockManager1 As Infragistics.Win.UltraWinDock.UltraDockManager
     Public WithEvents cboExtraFrequency As System.Windows.Forms.ComboBox
@@ -81,7 +81,7 @@ Partial Public Class frmFixedSA
 
 #End Region
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmFixedSA_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' This holds the designer layout before any saved layout is applied, so mnuReset can
         ' return to it. It must be captured before LoadLayout below.
         memoryStream = New MemoryStream
@@ -89,22 +89,22 @@ Partial Public Class frmFixedSA
         Me.UltraDockManager1.SaveAsBinary(memoryStream)
 
         'create custom docking style
-        Dim fi As New FileInfo(ultraDocManagerFileName)
+        Dim fi As New FileInfo(ultraDockManagerFileName)
         If Not fi.Exists Then
-            ' The first run writes the current layout to ultraDocManagerFileName, which mnuRestore
+            ' The first run writes the current layout to ultraDockManagerFileName, which mnuRestore
             ' later reads back.
-            DockLayoutManager.SaveLayout(ultraDocManagerFileName, UltraDockManager1)
+            DockLayoutManager.SaveLayout(ultraDockManagerFileName, UltraDockManager1)
         End If
 
         'load custom docking settings
-        Dim fi1 As New FileInfo(customUltraDocManagerFileName)
+        Dim fi1 As New FileInfo(customUltraDockManagerFileName)
         If fi1.Exists Then
-            DockLayoutManager.LoadLayout(customUltraDocManagerFileName, UltraDockManager1)
+            DockLayoutManager.LoadLayout(customUltraDockManagerFileName, UltraDockManager1)
         End If
 
 
         'Initialize serialized object
-        Helper.DeSerializeAppSettings(ms, AppConstants._APP_MORTGAGECALC_SERIALIZED_FILENAME)
+        Helper.DeSerializeAppSettings(mSerializer, AppConstants._APP_MORTGAGECALC_SERIALIZED_FILENAME)
 
     End Sub
 
@@ -112,7 +112,7 @@ Partial Public Class frmFixedSA
     Private Sub mnuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave.Click
 
         ' This overwrites the user's saved layout with the current arrangement.
-        DockLayoutManager.SaveLayout(customUltraDocManagerFileName, UltraDockManager1)
+        DockLayoutManager.SaveLayout(customUltraDockManagerFileName, UltraDockManager1)
 
     End Sub
 
@@ -130,7 +130,7 @@ Partial Public Class frmFixedSA
     End Sub
 
     Private Sub mnuRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRestore.Click
-        DockLayoutManager.LoadLayout(ultraDocManagerFileName, UltraDockManager1)
+        DockLayoutManager.LoadLayout(ultraDockManagerFileName, UltraDockManager1)
     End Sub
 
     Private Sub mnuShowAllItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuShowAllItems.Click
@@ -329,7 +329,7 @@ Partial Public Class frmFixedSA
     End Sub
 
     'Recalculate and redraw GUI related to cmdCalculate.Click() event
-    Private Sub mnuCalculateResults_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNew.Click
+    Private Sub mnuNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNew.Click
 
         CalculateResults()
 
@@ -353,7 +353,7 @@ Partial Public Class frmFixedSA
     End Sub
 
     ''' <summary>
-    ''' This is a second Load handler; it and Form1_Load both run on each load.
+    ''' This is a second Load handler; it and frmFixedSA_Load both run on each load.
     ''' </summary>
     Private Sub frmFixedStandAlone_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Default fixed rate mortgage date
@@ -411,7 +411,7 @@ Partial Public Class frmFixedSA
         mnuAlwaysOnTop.Checked = TopMost
     End Sub
 
-    Private Sub mnuCalculateResults_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCalculateResults.Click
+    Private Sub mnuCalculateResults_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCalculateResults.Click
         CalculateResults()
     End Sub
 

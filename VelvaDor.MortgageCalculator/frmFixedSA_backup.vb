@@ -24,8 +24,8 @@ Public Class frmFixedSA_Backup
     ''' Relative names, so both files resolve against the working directory. Me.GetType() is the
     ''' runtime type, so each derived form gets its own pair of files.
     ''' </summary>
-    Private ultraDocManagerFileName As String = "RETB." + Me.GetType().ToString() + ".udm"
-    Private customUltraDocManagerFileName As String = "RETB." + Me.GetType().ToString() + ".custom.udm"
+    Private ultraDockManagerFileName As String = "RETB." + Me.GetType().ToString() + ".udm"
+    Private customUltraDockManagerFileName As String = "RETB." + Me.GetType().ToString() + ".custom.udm"
 
     Public Sub New()
         MyBase.New()
@@ -100,32 +100,32 @@ Public Class frmFixedSA_Backup
 
 #Region "Shared file menu functions"
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmFixedSA_Backup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Save current state of dock to UltraDockManager (object memory)
         memoryStream = New IO.MemoryStream()
         ' The snapshot is taken before any saved layout is applied, so Reset Layout returns to the
         ' designer layout rather than a loaded one.
         Me.UltraDockManager1.SaveAsBinary(memoryStream)
 
-        Dim fileInfo As IO.FileInfo = New IO.FileInfo(ultraDocManagerFileName)
+        Dim fileInfo As IO.FileInfo = New IO.FileInfo(ultraDockManagerFileName)
         If fileInfo.Exists = False Then
             '  If the file hasn't been created yet, create it based on the
             '  current UltraDockManager settings.
-            DockLayoutManager.SaveLayout(ultraDocManagerFileName, UltraDockManager1)
+            DockLayoutManager.SaveLayout(ultraDockManagerFileName, UltraDockManager1)
         End If
         ' The user's saved layout, when there is one, is applied over the default.
-        fileInfo = New IO.FileInfo(customUltraDocManagerFileName)
+        fileInfo = New IO.FileInfo(customUltraDockManagerFileName)
 
         If fileInfo.Exists = True Then
             '  If the file was already present, use it to set the layout
             '  of the UltraDockManager.
-            DockLayoutManager.LoadLayout(customUltraDocManagerFileName, UltraDockManager1)
+            DockLayoutManager.LoadLayout(customUltraDockManagerFileName, UltraDockManager1)
         End If
 
     End Sub
 
     Private Sub mnuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave.Click
-        DockLayoutManager.SaveLayout(customUltraDocManagerFileName, Me.UltraDockManager1)
+        DockLayoutManager.SaveLayout(customUltraDockManagerFileName, Me.UltraDockManager1)
     End Sub
 
     Private Sub mnuReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuReset.Click
@@ -142,7 +142,7 @@ Public Class frmFixedSA_Backup
     End Sub
 
     Private Sub mnuRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRestore.Click
-        DockLayoutManager.LoadLayout(Me.ultraDocManagerFileName, UltraDockManager1)
+        DockLayoutManager.LoadLayout(Me.ultraDockManagerFileName, UltraDockManager1)
     End Sub
 
     Private Sub mnuShowAllItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuShowAllItems.Click
@@ -285,7 +285,7 @@ Public Class frmFixedSA_Backup
     ''' Verifies the values on the screen.
     ''' </summary>
     ''' <remarks>If the data on the form is valid, then the calculator calculates the results.</remarks>
-    Private Sub mnuCalculateResults_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNew.Click
+    Private Sub mnuNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNew.Click
         ' Runs when the New Calculator menu item is clicked.
         CalculateResults()
     End Sub

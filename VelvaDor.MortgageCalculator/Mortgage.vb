@@ -509,14 +509,14 @@ Public Class Mortgage
 		Dim myFormat As String = "###,###,##0.00"
 		' Counts the remaining payments including this one: term 360 at payment 61 gives 300. Each
 		' rate change therefore re-amortizes the current balance over the rest of the term.
-		Dim tmp_pmt As Integer = _loanTermMonths - PaymentNumber + 1
+		Dim remainingPayments As Integer = _loanTermMonths - PaymentNumber + 1
 
 		If PaymentNumber <= MonthsInterestOnly Then
 			' During the first MonthsInterestOnly payments only interest on the current balance is
 			' due.
 			Return cur_rate * balance
 		Else
-			Return Pmt(cur_rate, tmp_pmt, -1 * balance, 0, DueDate.EndOfPeriod)
+			Return Pmt(cur_rate, remainingPayments, -1 * balance, 0, DueDate.EndOfPeriod)
 		End If
 	End Function
 
@@ -708,7 +708,7 @@ Public Class Mortgage
 	''' Build the ammortization datasets for the given loan
 	''' </summary>
 	''' <returns>2 ammortization datasets for display in UI</returns>
-	Public Function AmmortizationSchedule() As DataSet
+	Public Function AmortizationSchedule() As DataSet
 		Dim count As Integer
 		Dim CurPrincipal, CumulativeInterest, TotalPrincipalPaid, newBalance As Double
 		Dim curMonth, curYear As Integer

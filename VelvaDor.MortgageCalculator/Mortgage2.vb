@@ -556,7 +556,7 @@ Public Class Mortgage2
     ''' Builds one row per month until the balance reaches zero or LoanTermMonths rows are written.
     ''' The table and column names must match the dsPropertyMortgage schema.
     ''' </summary>
-    Public Function AmmortizationSchedule() As DataSet
+    Public Function AmortizationSchedule() As DataSet
         Dim RemainingBalance As Double
         'principal Paid at period number whern extrpayment occurs
         Dim PrincipalPaidPerPeriod As Double

@@ -8,7 +8,7 @@ Public Class MortgageController
     Private Shared mCalculatorIcon As Icon
 
 #Region " Windows Form Designer generated code "
-    Public Enum CalclutatorType
+    Public Enum CalculatorType
         Fixed
         ARM
     End Enum
@@ -115,7 +115,7 @@ Public Class MortgageController
         ' open, so the process ends here.
         Environment.Exit(0)
     End Sub
-    Private Shared Sub DisposeAndInstiate(ByVal frm As Form)
+    Private Shared Sub DisposeAndInstantiate(ByVal frm As Form)
         ' Only one calculator form is kept; the previous one is closed before the new one takes
         ' its place, and its modal loop ends once control returns to it.
         If Not curForm Is Nothing Then curForm.Close()
@@ -132,28 +132,28 @@ Public Class MortgageController
     ''' frmFixedTortazo, and to frmARMSA from any other form. TypeOf on Nothing is False, so with no
     ''' current form an ARM request reaches the last branch.
     ''' </summary>
-    Public Shared Sub ShowCalculator(ByVal eCalculatorType As CalclutatorType, ByVal callingForm As Form)
+    Public Shared Sub ShowCalculator(ByVal eCalculatorType As CalculatorType, ByVal callingForm As Form)
         'this is where we decide on what calculator to show next
-        If TypeOf curForm Is frmARMSA And eCalculatorType = CalclutatorType.Fixed Then
+        If TypeOf curForm Is frmARMSA And eCalculatorType = CalculatorType.Fixed Then
             ShowFixedStandAlone()
-        ElseIf TypeOf curForm Is frmARMREPAT And eCalculatorType = CalclutatorType.Fixed Then
+        ElseIf TypeOf curForm Is frmARMREPAT And eCalculatorType = CalculatorType.Fixed Then
             ShowFixedTortazo()
-        ElseIf TypeOf curForm Is frmFixedTortazo And eCalculatorType = CalclutatorType.ARM Then
+        ElseIf TypeOf curForm Is frmFixedTortazo And eCalculatorType = CalculatorType.ARM Then
             ShowARMTortazo()
-        ElseIf Not TypeOf curForm Is frmARMSA And Not TypeOf curForm Is frmARMREPAT And Not TypeOf curForm Is frmFixedTortazo And eCalculatorType = CalclutatorType.ARM Then
+        ElseIf Not TypeOf curForm Is frmARMSA And Not TypeOf curForm Is frmARMREPAT And Not TypeOf curForm Is frmFixedTortazo And eCalculatorType = CalculatorType.ARM Then
             ShowARMStandAlone()
         End If
     End Sub
     Private Shared Sub ShowARMStandAlone()
-        DisposeAndInstiate(New frmARMSA())
+        DisposeAndInstantiate(New frmARMSA())
     End Sub
     Private Shared Sub ShowARMTortazo()
-        DisposeAndInstiate(New frmARMREPAT())
+        DisposeAndInstantiate(New frmARMREPAT())
     End Sub
     Private Shared Sub ShowFixedStandAlone()
-        DisposeAndInstiate(New frmFixedSA())
+        DisposeAndInstantiate(New frmFixedSA())
     End Sub
     Private Shared Sub ShowFixedTortazo()
-        DisposeAndInstiate(New frmFixedTortazo())
+        DisposeAndInstantiate(New frmFixedTortazo())
     End Sub
 End Class

@@ -426,7 +426,7 @@ Public Class Mortgage_Backup
 	''' Build the ammortization datasets for the given loan
 	''' </summary>
 	''' <returns>2 ammortization datasets for display in UI</returns>
-	Public Function AmmortizationSchedule() As DataSet
+	Public Function AmortizationSchedule() As DataSet
 		Dim count As Integer
 		Dim CurPrincipal, CumulativeInterest, TotalPrincipalPaid, newBalance As Double
 		Dim curMonth, curYear As Integer

@@ -42,7 +42,7 @@ Public Class frmARMSA
             Me.grdAmortizationSchedule.DataSource = Nothing
             Me.chartMortgage.Data.DataSource = Nothing
 
-            dsMortgage = _arm.AmmortizationSchedule()
+            dsMortgage = _arm.AmortizationSchedule()
             Me.grdAmortizationSchedule.SetDataBinding(dsMortgage, "amortization")
 
             Me.chartMortgage.Data.DataSource = dsMortgage.Tables("chart")

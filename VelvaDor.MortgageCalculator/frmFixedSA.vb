@@ -184,7 +184,7 @@ Partial Public Class frmFixedSA
 
             ' CType throws if the schedule is not a dsPropertyMortgage. The grid and chart below
             ' need its "amortization" and "chart" tables.
-            ds = CType(_fixed.AmmortizationSchedule, EvbeVex.dsPropertyMortgage)
+            ds = CType(_fixed.AmortizationSchedule, EvbeVex.dsPropertyMortgage)
 
             grdAmortizationSchedule.SetDataBinding(ds, "amortization")
             chartMortgage.Data.DataSource = ds.Tables("chart")
@@ -392,11 +392,11 @@ Partial Public Class frmFixedSA
     End Sub
 
     Private Sub mnuFixedRateMortgage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFixedRateMortgage.Click
-        MortgageController.ShowCalculator(MortgageController.CalclutatorType.Fixed, Me)
+        MortgageController.ShowCalculator(MortgageController.CalculatorType.Fixed, Me)
     End Sub
 
     Private Sub mnuAdjustableRateMortgage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAdjustableRateMortgage.Click
-        MortgageController.ShowCalculator(MortgageController.CalclutatorType.ARM, Me)
+        MortgageController.ShowCalculator(MortgageController.CalculatorType.ARM, Me)
     End Sub
 
     Private Sub mnuCalculator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCalculator.Click

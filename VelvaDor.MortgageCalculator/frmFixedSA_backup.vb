@@ -179,7 +179,7 @@ Public Class frmFixedSA_Backup
             txtWithTaxInsurancePMI.Text = Format(_fixed.MonthlyPayment + _fixed.TaxInsurancePMI, currencyFormat)
 
             grdAmortizationSchedule.DataSource = Nothing
-            grdAmortizationSchedule.DataSource = _fixed.AmmortizationSchedule
+            grdAmortizationSchedule.DataSource = _fixed.AmortizationSchedule
             ' Must match DataGridTableStyle1.MappingName, or the column formats and headers are
             ' not applied.
             grdAmortizationSchedule.DataMember = "amortization"
@@ -347,11 +347,11 @@ Public Class frmFixedSA_Backup
     End Sub
 
     Private Sub mnuFixedRateMortgage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFixedRateMortgage.Click
-        MortgageController.ShowCalculator(MortgageController.CalclutatorType.Fixed, Me)
+        MortgageController.ShowCalculator(MortgageController.CalculatorType.Fixed, Me)
     End Sub
 
     Private Sub mnuAdjustableRateMortgage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAdjustableRateMortgage.Click
-        MortgageController.ShowCalculator(MortgageController.CalclutatorType.ARM, Me)
+        MortgageController.ShowCalculator(MortgageController.CalculatorType.ARM, Me)
     End Sub
 
     Private Sub mnuCalculator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCalculator.Click

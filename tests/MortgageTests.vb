@@ -38,7 +38,7 @@ Public Class MortgageTests
         fixedLoan.LoanType = CInt(Mortgage.LoanTypeEnum.Fixed)
         fixedLoan.ExtraPaymentAmount = extra
         Assert.True(fixedLoan.Valid())
-        Dim table As DataTable = fixedLoan.AmmortizationSchedule().Tables("amortization")
+        Dim table As DataTable = fixedLoan.AmortizationSchedule().Tables("amortization")
         Dim principal As Double = 0, interest As Double = 0
         For Each row As DataRow In table.Rows
             principal += CDbl(row("Principal"))

@@ -296,12 +296,11 @@ Public Class Mortgage2
     ''' reads index i.
     ''' </summary>
     Public Function BuildRates()
-        _rates = Nothing
         _rates = New Collection
         Dim curPayPeriodRate As Double = _periodicRate
         Dim rateChangeNumber As Integer = 0
-        Dim pp As Double
-        Dim ff As Boolean
+        Dim rateStep As Double
+        Dim rateRises As Boolean
         ' Seeds Rnd from the clock, so the random index types give a different path on every call.
         Randomize()
         _rates.Add(_periodicRate)
@@ -329,27 +328,27 @@ Public Class Mortgage2
                         If i Mod _monthsBetweenRateAdjustments = 0 Then
                             ' Rnd is in [0, 1), so each step moves by a fraction of the cap, never
                             ' the full cap.
-                            If rateChangeNumber = _initialRateTerm / 12 Then pp = Rnd() * _maxInitialRateAdjustment / 12 / 100 : curPayPeriodRate += pp
-                            If rateChangeNumber > _initialRateTerm / 12 Then pp = Rnd() * _subsequentRateAdjustment / 12 / 100 : curPayPeriodRate += pp
+                            If rateChangeNumber = _initialRateTerm / 12 Then rateStep = Rnd() * _maxInitialRateAdjustment / 12 / 100 : curPayPeriodRate += rateStep
+                            If rateChangeNumber > _initialRateTerm / 12 Then rateStep = Rnd() * _subsequentRateAdjustment / 12 / 100 : curPayPeriodRate += rateStep
                         End If
                     Case IndexType.Downward
                         If i Mod _monthsBetweenRateAdjustments = 0 Then
-                            If rateChangeNumber = _initialRateTerm / 12 Then pp = Rnd() * _maxInitialRateAdjustment / 12 / 100 : curPayPeriodRate -= pp
-                            If rateChangeNumber > _initialRateTerm / 12 Then pp = Rnd() * _subsequentRateAdjustment / 12 / 100 : curPayPeriodRate -= pp
+                            If rateChangeNumber = _initialRateTerm / 12 Then rateStep = Rnd() * _maxInitialRateAdjustment / 12 / 100 : curPayPeriodRate -= rateStep
+                            If rateChangeNumber > _initialRateTerm / 12 Then rateStep = Rnd() * _subsequentRateAdjustment / 12 / 100 : curPayPeriodRate -= rateStep
                         End If
                     Case IndexType.Random
                         If i Mod _monthsBetweenRateAdjustments = 0 Then
                             ' Rounds Rnd to 0 or 1, so the move is up or down about half the time.
-                            ff = CType(CInt(Rnd() * 1), Boolean)
-                            If rateChangeNumber = _initialRateTerm / 12 Then pp = Rnd() * _maxInitialRateAdjustment / 12 / 100 : If ff = True Then curPayPeriodRate += pp Else curPayPeriodRate -= pp
-                            If rateChangeNumber > _initialRateTerm / 12 Then pp = Rnd() * _subsequentRateAdjustment / 12 / 100 : If ff = True Then curPayPeriodRate += pp Else curPayPeriodRate -= pp
+                            rateRises = CType(CInt(Rnd() * 1), Boolean)
+                            If rateChangeNumber = _initialRateTerm / 12 Then rateStep = Rnd() * _maxInitialRateAdjustment / 12 / 100 : If rateRises = True Then curPayPeriodRate += rateStep Else curPayPeriodRate -= rateStep
+                            If rateChangeNumber > _initialRateTerm / 12 Then rateStep = Rnd() * _subsequentRateAdjustment / 12 / 100 : If rateRises = True Then curPayPeriodRate += rateStep Else curPayPeriodRate -= rateStep
                         End If
                     Case IndexType.Volitile
                         If i Mod _monthsBetweenRateAdjustments = 0 Then
                             ' Rates rise in the first half of the term and fall in the second.
-                            If i < _loanTermMonths / 2 Then ff = True Else ff = False
-                            If rateChangeNumber = _initialRateTerm / 12 Then pp = Rnd() * _maxInitialRateAdjustment / 12 / 100 : If ff = True Then curPayPeriodRate += pp Else curPayPeriodRate -= pp
-                            If rateChangeNumber > _initialRateTerm / 12 Then pp = Rnd() * _subsequentRateAdjustment / 12 / 100 : If ff = True Then curPayPeriodRate += pp Else curPayPeriodRate -= pp
+                            If i < _loanTermMonths / 2 Then rateRises = True Else rateRises = False
+                            If rateChangeNumber = _initialRateTerm / 12 Then rateStep = Rnd() * _maxInitialRateAdjustment / 12 / 100 : If rateRises = True Then curPayPeriodRate += rateStep Else curPayPeriodRate -= rateStep
+                            If rateChangeNumber > _initialRateTerm / 12 Then rateStep = Rnd() * _subsequentRateAdjustment / 12 / 100 : If rateRises = True Then curPayPeriodRate += rateStep Else curPayPeriodRate -= rateStep
                         End If
 
                 End Select
@@ -575,8 +574,7 @@ Public Class Mortgage2
 
         'instantiate new dataset
         Dim dsAmortization As dsPropertyMortgage = New dsPropertyMortgage
-        Dim dt As DataRow
-        Dim data As String = "$###,###,##0.00"
+        Dim dr As DataRow
 
         'monthly payments
         Dim curMonthlyPayment As Double = Me.MonthlyPayment
@@ -649,27 +647,27 @@ Public Class Mortgage2
             _totalPayments = CumInterestPayments + CumPrincipalPayments
             _numPayments = i
 
-            dt = dsAmortization.Tables("amortization").NewRow
-            dt.Item("MonthNumber") = i
-            dt.Item("Month") = MonthName(curMonth, True) & " " & CType(CurYear, String)
+            dr = dsAmortization.Tables("amortization").NewRow
+            dr.Item("MonthNumber") = i
+            dr.Item("Month") = MonthName(curMonth, True) & " " & CType(CurYear, String)
             ' Stores an annual fraction, not a percent: 0.005 a month is written as 0.06.
-            If _loanType = LoanTypeEnum.ARM Then dt.Item("Rate") = _rates(i) * 12
-            dt.Item("Principal") = PrincipalPaidPerPeriod
-            dt.Item("Interest") = curInterestPayment
-            dt.Item("Balance") = RemainingBalance
-            dt.Item("Payment") = curTotalPayment
-            dt.Item("CumulativeInterest") = CumInterestPayments
-            dt.Item("CumulativePrincipal") = CumPrincipalPayments
+            If _loanType = LoanTypeEnum.ARM Then dr.Item("Rate") = _rates(i) * 12
+            dr.Item("Principal") = PrincipalPaidPerPeriod
+            dr.Item("Interest") = curInterestPayment
+            dr.Item("Balance") = RemainingBalance
+            dr.Item("Payment") = curTotalPayment
+            dr.Item("CumulativeInterest") = CumInterestPayments
+            dr.Item("CumulativePrincipal") = CumPrincipalPayments
             ' Records the scheduled extra amount, or 0 in months without one when extras are
             ' yearly.
             If _extraPaymentFrequency = PaymentFrequencyEnum.Monthly Then
-                dt.Item("ExtraPrincipal") = _extraPaymentAmount
+                dr.Item("ExtraPrincipal") = _extraPaymentAmount
             ElseIf i Mod 12 = 0 Then
-                dt.Item("ExtraPrincipal") = _extraPaymentAmount
+                dr.Item("ExtraPrincipal") = _extraPaymentAmount
             Else
-                dt.Item("ExtraPrincipal") = 0
+                dr.Item("ExtraPrincipal") = 0
             End If
-            dsAmortization.Tables("amortization").Rows.Add(dt)
+            dsAmortization.Tables("amortization").Rows.Add(dr)
             ' The month label rolls over after December. Example: a November start gives Nov, Dec,
             ' then Jan of the next year.
             curMonth += 1

@@ -16,33 +16,33 @@ Public Class Form1
 
     Public Sub OutputExcel()
         Dim count As Integer
-        Dim b As New System.Text.StringBuilder
+        Dim html As New System.Text.StringBuilder
 
         ' Create title
-        b.Append("<TABLE Border=1 ID=""Table1"">")
-        b.Append("<TR><TD ColSpan=4><Font Size=5>Emp Info Report</Font></TD></TR>")
-        b.Append("<TR><TH>Emp No</TH><TH>Emp Name</TH><TH>Salary</TH><TH>Dept Id</TH></TR>")
+        html.Append("<TABLE Border=1 ID=""Table1"">")
+        html.Append("<TR><TD ColSpan=4><Font Size=5>Emp Info Report</Font></TD></TR>")
+        html.Append("<TR><TH>Emp No</TH><TH>Emp Name</TH><TH>Salary</TH><TH>Dept Id</TH></TR>")
 
         ' Runs 11 times, count 0 to 10; row 3 gets salary 30 and dept 6.
         For count = 0 To 10
-            b.Append("<TR>" & _
+            html.Append("<TR>" & _
                 "<TD>" & count & "</TD>" & _
                 "<TD>Employe" & count & "</TD>" & _
                 "<TD>" & 10 * count & "</TD>" & _
                 "<TD>" & 2 * count & "</TD>" & _
                 "</TR>")
         Next
-        b.Append("</TABLE>")
+        html.Append("</TABLE>")
 
         ' After the loop count is 11, one past the last index, which equals the number of rows
         ' written.
-        b.Append("<BR><BR><B>Total Number of Employees are " & _
+        html.Append("<BR><BR><B>Total Number of Employees are " & _
             count.ToString() & "</B>")
 
         ' HTML is saved under an .xls name relative to the current directory, and that same name is
         ' started.
         Dim myStreamWriter As StreamWriter = New StreamWriter("FredXLS.xls")
-        myStreamWriter.Write(b.ToString())
+        myStreamWriter.Write(html.ToString())
         myStreamWriter.Close()
         Process.Start("FredXLS.xls")
     End Sub

@@ -66,16 +66,16 @@ Public Class Helper
     Public Shared Function DeSerializeAppSettings(ByVal obj As Object, ByVal filename As String) As Object
         Dim fi As New FileInfo(filename)
         If fi.Exists Then
-            Dim s As Object
+            Dim settings As Object
             Dim objType As Type = obj.GetType
             Dim ser As New XmlSerializer(objType)
             Dim stream As FileStream = New FileStream(filename, FileMode.Open) 'application settings filename
             Try
-                s = ser.Deserialize(stream)
+                settings = ser.Deserialize(stream)
             Finally
                 stream.Close()
             End Try
-            Return s
+            Return settings
         End If
         ' A missing file yields Nothing instead of an exception.
         Return Nothing

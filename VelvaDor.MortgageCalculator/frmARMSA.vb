@@ -22,7 +22,7 @@ Public Class frmARMSA
     Public Overrides Function CalculateResults() As Boolean
         Dim MoneyStr1 As String = "$###,###,###.00"
         Dim PercentStr1 As String = "#0.00%"
-        Dim dsMortgage As New dsPropertyMortgage
+        Dim dsMortgage As dsPropertyMortgage
         Me.ClearWEPValues()
 
         ' Validation runs before GetValues because its CInt and CDbl conversions throw on

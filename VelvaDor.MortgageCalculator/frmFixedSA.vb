@@ -147,7 +147,7 @@ Partial Public Class frmFixedSA
         Dim textFormatter As String = "$###,###,###.00"
         Dim ratePercentFormatter As String = "#0.00%"
 
-        Dim ds As New EvbeVex.dsPropertyMortgage
+        Dim ds As EvbeVex.dsPropertyMortgage
 
         ' WEP fields are cleared first so results from an earlier run with extra payments don't
         ' stay when this run has none or fails validation.

@@ -716,7 +716,7 @@ Public Class Mortgage
 		Dim CurInterestPayment As Double
 		Dim curPrincipalPayment As Double
 
-		Dim ds As New DsPropertyMortgage
+		Dim ds As New dsPropertyMortgage
 		Dim dr As DataRow
 		Dim myFormat As String = "$###,###,##0.00"
 
@@ -755,7 +755,7 @@ Public Class Mortgage
 						' portion is zero and only extra payments lower the balance.
 						CurTotalPayment = CType(CurPrincipal * _rates(count), Double)
 					Else
-						CurTotalPayment = CType(CurPrincipal * PeriodicRate, Double)
+						CurTotalPayment = CurPrincipal * PeriodicRate
 					End If
 
 				End If

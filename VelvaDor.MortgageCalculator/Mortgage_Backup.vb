@@ -434,7 +434,7 @@ Public Class Mortgage_Backup
 		Dim CurInterestPayment As Double
 		Dim curPrincipalPayment As Double
 
-		Dim ds As New DsPropertyMortgage
+		Dim ds As New dsPropertyMortgage
 		Dim dr As DataRow
 		Dim myFormat As String = "$###,###,##0.00"
 

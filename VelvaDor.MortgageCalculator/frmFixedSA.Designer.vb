@@ -343,7 +343,7 @@ Partial Class frmFixedSA
         '
         Me.txtRate.BackColor = System.Drawing.Color.LightGoldenrodYellow
         Me.txtRate.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtRate.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Percentage_
+        Me.txtRate.DataType = VelvaDor.UIComponents.Enumerations.RDataType.Integer_
         Me.txtRate.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtRate.Location = New System.Drawing.Point(136, 24)
         Me.txtRate.Name = "txtRate"

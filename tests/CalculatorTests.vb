@@ -80,6 +80,10 @@ Public Class CalculatorTests
             Assert.False(form.CalculateResults())
             Assert.Equal("Please provide a valid Loan Amount", ErrorText(form, form.txtPrincipal))
             form.txtPrincipal.Text = "65600"
+            form.txtRate.Text = "abc"
+            Assert.False(form.CalculateResults())
+            Assert.Equal("Please provide a valid Interest Rate", ErrorText(form, form.txtRate))
+            form.txtRate.Text = "6"
             form.txtTerm.Text = "thirty"
             Assert.False(form.CalculateResults())
             Assert.Equal("Please provide a valid Term for the loan", ErrorText(form, form.txtTerm))
